@@ -94,7 +94,7 @@ Public Class frmParity
 
             If strData.Length = 0 Then Exit Sub
 
-            If nDisplayMode = DisplayMode.AsciiMode Then
+            If nDisplayMode = DisplayMode.CharMode Then
 
                 '主界面的字符串方式，副界面HexChars/String
                 txtHex.Text = ByteProcess.StringToHexChars(strData)
