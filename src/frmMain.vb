@@ -423,7 +423,7 @@ Public Class frmMain
             ' New error rows go at index nRecordsError, which must equal the row count loaded by
             ' RefreshDataError.
             .Rows(nRecordsError).Item("ID") = nRecordsError + 1
-            .Rows(nRecordsError).Item("TickCount") = My.Computer.Clock.TickCount.ToString
+            .Rows(nRecordsError).Item("TickCount1") = My.Computer.Clock.TickCount.ToString
             .Rows(nRecordsError).Item("Time1") = Now.ToString("HH:mm:ss")
             If nDisplayMode = CommonParity.DisplayMode.HexMode Then
                 .Rows(nRecordsError).Item("Data1") = strOriginHex

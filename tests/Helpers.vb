@@ -85,6 +85,15 @@ Module Helpers
     End Sub
 
     ''' <summary>
+    ''' Clicks a row header of the grid, as the user does to choose that row.
+    ''' </summary>
+    Public Sub ClickRowHeader(ByVal dgv As DataGridView, ByVal nRow As Integer)
+        dgv.CurrentCell = dgv.Rows(nRow).Cells(0)
+        Dim args As New DataGridViewCellMouseEventArgs(-1, nRow, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+        GetType(DataGridView).GetMethod("OnRowHeaderMouseClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(dgv, {args})
+    End Sub
+
+    ''' <summary>
     ''' The device at the other end of the port pair.
     ''' </summary>
     Public Function OpenFarEnd() As SerialPort
