@@ -68,7 +68,7 @@ Module ByteProcess
     ' ---------------------------------------------------------------------
     ' ("ABC", " "c) -> "A B C"
     Public Function InsertCharToString(ByVal strData As String, ByVal ch As Char) As String
-        Return String.Join(ch, strData.ToCharArray)
+        Return String.Join(ch, strData.Select(Function(c) c.ToString))
     End Function
 
     ' ---------------------------------------------------------------------

@@ -126,18 +126,26 @@ Module Helpers
     End Sub
 
     ''' <summary>
-    ''' Shows the main window with the port on /dev/ttyS90 and these settings, and opens the port
-    ''' with its Open menu.
+    ''' Shows the main window with the port on /dev/ttyS90 and these settings, on a fresh database.
     ''' </summary>
-    Public Function OpenMain(ByVal nDisplay As Integer, ByVal nWork As Integer, ByVal nCheck As Integer, ByVal nEnd As Integer) As TestPort.frmMain
+    Public Function ShowMain(ByVal nDisplay As Integer, ByVal nWork As Integer, ByVal nCheck As Integer, ByVal nEnd As Integer) As TestPort.frmMain
+        ' Windows' serial event thread, as the launcher starts it for the program
+        Static bEvents As Boolean
+        If Not bEvents Then TestPortLauncher.SerialEvents.Start()
+        bEvents = True
+
         Settings.PortName = "/dev/ttyS90"
         Settings.DisplayMode = nDisplay
         Settings.WorkMode = nWork
         Settings.CheckMode = nCheck
         Settings.EndMark = nEnd
+        Settings.RecordError = False
+        Settings.RecordProtocol = False
+        Settings.SoundMark = False
         Dim main As TestPort.frmMain = Forms.frmMain
         main.Show()
         Pump(100)
+        FreshDatabase()
         Return main
     End Function
 
