@@ -10,7 +10,7 @@ Public Class MainTests
 
     Private ReadOnly far As SerialPort = OpenFarEnd()
 
-    Public Overloads Sub Dispose()
+    Public Overrides Sub Dispose()
         far.Close()
         MyBase.Dispose()
     End Sub
