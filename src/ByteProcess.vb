@@ -30,7 +30,12 @@ Module ByteProcess
     End Function
 
     Public Function StringToHexChars(ByVal strData As String) As String
-        Return BytesToHexChars(encSingleByte.GetBytes(strData))
+        Return BytesToHexChars(StringToBytes(strData))
+    End Function
+
+    ' one byte a character
+    Public Function StringToBytes(ByVal strData As String) As Byte()
+        Return encSingleByte.GetBytes(strData)
     End Function
 
     ' ---------------------------------------------------------------------

@@ -6,9 +6,9 @@ Module ParityProcess
 
     ' ---------------------------------------------------------------------
     ' bytes of a hex or char string
-    Private Function GetBytes(ByVal strData As String, ByVal nMode As Integer) As Byte()
+    Public Function GetBytes(ByVal strData As String, ByVal nMode As Integer) As Byte()
         If nMode = DisplayMode.HexMode Then Return ByteProcess.HexCharsToBytes(strData)
-        Return ByteProcess.HexCharsToBytes(ByteProcess.StringToHexChars(strData))
+        Return ByteProcess.StringToBytes(strData)
     End Function
 
     ' ---------------------------------------------------------------------

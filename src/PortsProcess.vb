@@ -41,9 +41,7 @@ Module PortsProcess
     ' as the log shows it
     Public Function SendData(ByVal port As SerialPort, ByVal strData As String, ByVal nCheck As Integer, ByVal nEnd As Integer, ByVal nMode As Integer) As String
         Dim strFrame As String = ParityProcess.GetEntirePackage(strData, nCheck, nEnd, nMode)
-        Dim strHex As String = strFrame
-        If nMode = DisplayMode.CharMode Then strHex = ByteProcess.StringToHexChars(strFrame)
-        Dim bytes() As Byte = ByteProcess.HexCharsToBytes(strHex)
+        Dim bytes() As Byte = ParityProcess.GetBytes(strFrame, nMode)
         port.Write(bytes, 0, bytes.Length)
         Return strFrame
     End Function

@@ -88,6 +88,15 @@ Public Class MainTests
         main.txtData.Text = ""
         main.Item_Send.PerformClick()
         Assert.Equal("", ReadFarEnd(far, 300))
+
+        ' char mode sends the text's bytes, capitalized and without spaces, then the check as text
+        nDisplayMode = DisplayMode.CharMode
+        nCheckMode = CheckMode.Chk_Xor
+        bCapitalize = True
+        bDelSpace = True
+        main.txtData.Text = "a b"
+        main.Item_Send.PerformClick()
+        Assert.Equal("AB03" & vbCr, HexCharsToString(ReadFarEnd(far)))
     End Sub
 
     <Fact>
