@@ -4,7 +4,8 @@
 #   stand-in with unixODBC; makes PortBytes.accdb beside TestPort.exe from src/PortBytes.sql
 #   when it is missing; starts the port pair /dev/ttyS90 <-> /dev/ttyS91 when it is not there;
 #   then runs TestPort through the launcher with MONO_IOMAP=all and the modem-line shim, under
-#   xvfb-run when there is no DISPLAY.
+#   xvfb-run when there is no DISPLAY. Help > Topics opens TestPort.chm in the program that
+#   MONO_HELP_VIEWER names: xchm, unless the caller has set it.
 # With arguments, it runs that command in the same setting instead (the tests do).
 set -e
 root=$(cd "$(dirname "$0")/.." && pwd)
@@ -35,7 +36,7 @@ if ! pgrep -f "link=/dev/ttyS90" >/dev/null; then
     for _ in $(seq 50); do [ -e /dev/ttyS91 ] && break; sleep 0.1; done
 fi
 
-export MONO_IOMAP=all LD_PRELOAD="$lib/libmodemlines.so"
+export MONO_IOMAP=all LD_PRELOAD="$lib/libmodemlines.so" MONO_HELP_VIEWER="${MONO_HELP_VIEWER:-xchm}"
 [ $# -gt 0 ] || set -- mono "$out/TestPortLauncher.exe"
 if [ -z "$DISPLAY" ]; then
     exec xvfb-run -a -s "-screen 0 1600x1000x24" "$@"
