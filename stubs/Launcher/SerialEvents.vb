@@ -73,8 +73,9 @@ Public Class SerialEvents
                     If port IsNot Nothing AndAlso port.IsOpen Then ports.Add(port)
                 Next
             Next
-        Catch ex As InvalidOperationException
-            ' a form opened or closed during the walk; the next pass sees it
+        Catch ex As Exception
+            ' a form opened or closed during the walk (Mono may then hand out Nothing or throw
+            ' InvalidOperationException); the next pass sees it
         End Try
         Return ports
     End Function
