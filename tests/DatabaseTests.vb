@@ -40,14 +40,14 @@ Public Class DatabaseTests
     <Fact>
     Public Sub Protocols_EnlargeSpreadsTheIDsAndNormalNumbersThemAgain()
         For i As Integer = 1 To 12
-            AddProtocols("Protocols_Char", {i, "M" & i, "S" & i})
+            AddRows("Protocols_Char", {i, "M" & i, "S" & i})
         Next
         Dim protocols As frmProtocols = ShowProtocols()
 
         protocols.btEnlarge.PerformClick()
         Assert.Equal("10,20,30,40,50,60,70,80,90,100,110,120", IDs("Protocols_Char"))
 
-        AddProtocols("Protocols_Char", {15, "between", ""})
+        AddRows("Protocols_Char", {15, "between", ""})
         protocols.btNormal.PerformClick()
         Assert.Equal("1,2,3,4,5,6,7,8,9,10,11,12,13", IDs("Protocols_Char"))
         Assert.Equal("between", Table("SELECT * FROM Protocols_Char ORDER BY [ID]").Rows(1)("Master"))
@@ -55,7 +55,7 @@ Public Class DatabaseTests
 
     <Fact>
     Public Sub Protocols_DeleteAllEmptiesTheTableOnlyWhenConfirmed()
-        AddProtocols("Protocols_Char", {1, "A", "B"}, {2, "C", "D"})
+        AddRows("Protocols_Char", {1, "A", "B"}, {2, "C", "D"})
         Dim protocols As frmProtocols = ShowProtocols()
 
         Answer("No")
@@ -71,7 +71,7 @@ Public Class DatabaseTests
     <Fact>
     Public Sub Protocols_FormatNamesTheFirstBadHexCellAndSavesOnlyWhenAllAreGood()
         nDisplayMode = DisplayMode.HexMode
-        AddProtocols("Protocols_Hex", {1, "0a03", "0b**"}, {2, "01", "ABC"})
+        AddRows("Protocols_Hex", {1, "0a03", "0b**"}, {2, "01", "ABC"})
         Dim protocols As frmProtocols = ShowProtocols()
         Assert.Equal("Hex Protocols Management", protocols.Text)
 
@@ -107,7 +107,7 @@ Public Class DatabaseTests
 
     <Fact>
     Public Sub Protocols_RowHeaderCopiesMasterOrSlaveByWorkMode()
-        AddProtocols("Protocols_Char", {1, "PING", "PONG"})
+        AddRows("Protocols_Char", {1, "PING", "PONG"})
         Dim protocols As frmProtocols = ShowProtocols()
 
         nWorkMode = WorkMode.Master
@@ -120,11 +120,7 @@ Public Class DatabaseTests
     End Sub
 
     Private Function ShowPhoneBook(ParamArray rows()() As Object) As frmPhoneBook
-        Dim data As New ADO_NET_ACCESS(strDataPath, "SELECT * FROM PhoneBook", AccessVersion.Version_2010)
-        For Each row() As Object In rows
-            data.dt.Rows.Add(row)
-        Next
-        data.WriteData()
+        AddRows("PhoneBook", rows)
         Settings.OutNum = "9"
         Settings.ExtensionLength = 4
         Settings.IP_Num = ""
@@ -197,9 +193,7 @@ Public Class DatabaseTests
 
     <Fact>
     Public Sub Report_DeleteAllEmptiesTheErrorRecords()
-        Dim data As New ADO_NET_ACCESS(strDataPath, "SELECT * FROM RecordError", AccessVersion.Version_2010)
-        data.dt.Rows.Add(1, "100", "10:00:00", "0102")
-        data.WriteData()
+        AddRows("RecordError", {1, "100", "10:00:00", "0102"})
         Dim report As frmReport = Forms.frmReport
         report.Show()
         Assert.Equal(1, report.dgv_Error.RowCount)

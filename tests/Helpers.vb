@@ -74,9 +74,9 @@ Module Helpers
     End Function
 
     ''' <summary>
-    ''' Writes rows of (ID, Master, Slave) into a protocol table.
+    ''' Writes rows, each in the table's column order, into a table.
     ''' </summary>
-    Public Sub AddProtocols(ByVal strTable As String, ParamArray rows()() As Object)
+    Public Sub AddRows(ByVal strTable As String, ParamArray rows()() As Object)
         Dim data As New TestPort.ADO_NET_ACCESS(TestPort.strDataPath, "SELECT * FROM " & strTable, TestPort.AccessVersion.Version_2010)
         For Each row() As Object In rows
             data.dt.Rows.Add(row)

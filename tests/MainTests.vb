@@ -122,7 +122,7 @@ Public Class MainTests
     <Fact>
     Public Sub Master_SendsTheRowsInTurnStoresRepliesAndRecordsBadOnes()
         Dim main As frmMain = ShowMain(DisplayMode.HexMode, WorkMode.Master, CheckMode.Chk_CRC, EndMark.Add_CR)
-        AddProtocols("Protocols_Hex", {1, "0101", DBNull.Value}, {2, "0202", DBNull.Value})
+        AddRows("Protocols_Hex", {1, "0101", DBNull.Value}, {2, "0202", DBNull.Value})
         bRecordProtocol = True
         bRecordError = True
         main.timer_Master.Interval = 1000
@@ -150,7 +150,7 @@ Public Class MainTests
     <Fact>
     Public Sub Slave_AnswersAMatchingFrameAndRecordsAnUnknownOne()
         Dim main As frmMain = ShowMain(DisplayMode.HexMode, WorkMode.Slave, CheckMode.Chk_CRC, EndMark.Add_CR)
-        AddProtocols("Protocols_Hex", {1, "0103****", "AA**"})
+        AddRows("Protocols_Hex", {1, "0103****", "AA**"})
         bRecordProtocol = True
         bAsteriskHex = True
         main.Item_Open.PerformClick()
