@@ -243,6 +243,9 @@ Public Class frmMain
         ' An empty strDataPath marks the database as absent, and Item_Open_Click checks for it.
         If Not My.Computer.FileSystem.FileExists(strDataPath) Then
             strDataPath = ""
+            ' Master and Slave work on its tables, so without it the work mode is Normal, as Setup
+            ' makes it.
+            nWorkMode = WorkMode.Normal
 
             Me.Item_PhoneBook.Enabled = False
             Me.Item_Protocols.Enabled = False

@@ -126,14 +126,19 @@ Module Helpers
     End Sub
 
     ''' <summary>
-    ''' Shows the main window with the port on /dev/ttyS90 and these settings, on a fresh database.
+    ''' Windows' serial event thread, as the launcher starts it for the program, once.
     ''' </summary>
-    Public Function ShowMain(ByVal nDisplay As Integer, ByVal nWork As Integer, ByVal nCheck As Integer, ByVal nEnd As Integer) As TestPort.frmMain
-        ' Windows' serial event thread, as the launcher starts it for the program
+    Public Sub StartSerialEvents()
         Static bEvents As Boolean
         If Not bEvents Then TestPortLauncher.SerialEvents.Start()
         bEvents = True
+    End Sub
 
+    ''' <summary>
+    ''' Shows the main window with the port on /dev/ttyS90 and these settings, on a fresh database.
+    ''' </summary>
+    Public Function ShowMain(ByVal nDisplay As Integer, ByVal nWork As Integer, ByVal nCheck As Integer, ByVal nEnd As Integer) As TestPort.frmMain
+        StartSerialEvents()
         Settings.PortName = "/dev/ttyS90"
         Settings.DisplayMode = nDisplay
         Settings.WorkMode = nWork

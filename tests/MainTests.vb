@@ -31,7 +31,13 @@ Public Class MainTests
     End Sub
 
     <Fact>
-    Public Sub Load_WithoutTheDatabaseGreysItsMenus()
+    Public Sub Load_WithoutTheDatabaseGreysItsMenusAndWorksInNormalMode()
+        StartSerialEvents()
+        ' saved settings of a Slave that stores unknown frames
+        Settings.PortName = "/dev/ttyS90"
+        Settings.DisplayMode = DisplayMode.HexMode
+        Settings.WorkMode = WorkMode.Slave
+        Settings.RecordProtocol = True
         Dim strFile As String = Path.Combine(GetAppPath, "PortBytes.accdb")
         File.Move(strFile, strFile & ".away")
         Try
@@ -41,6 +47,13 @@ Public Class MainTests
             Assert.False(main.Item_Protocols.Enabled)
             Assert.False(main.Item_PhoneBook.Enabled)
             Assert.False(main.Item_Report.Enabled)
+
+            ' with no protocol table a frame that arrives is only shown
+            main.Item_Open.PerformClick()
+            WriteFarEnd(far, "0102")
+            Pump(500)
+            Assert.Equal("0102", main.txtData.Text)
+            Assert.Equal(WorkMode.Normal, nWorkMode)
         Finally
             File.Move(strFile & ".away", strFile)
         End Try
