@@ -460,8 +460,12 @@ Public Class frmMain
             Exit Sub
         End If
 
-        ' null value in dataSet
-        If IsDBNull(dt.Rows(nCurrentRow).Item("Master")) Then Exit Sub
+        ' A row with no Master value sends nothing, and the next tick goes on to the next row.
+        If IsDBNull(dt.Rows(nCurrentRow).Item("Master")) Then
+            nCurrentRow += 1
+            If nCurrentRow = nRecords Then nCurrentRow = 0
+            Exit Sub
+        End If
 
         ' prepare return data
         Dim strCommand = RandomPackage(dt.Rows(nCurrentRow).Item("Master"), bAsteriskHex)

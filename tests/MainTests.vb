@@ -135,7 +135,7 @@ Public Class MainTests
     <Fact>
     Public Sub Master_SendsTheRowsInTurnStoresRepliesAndRecordsBadOnes()
         Dim main As frmMain = ShowMain(DisplayMode.HexMode, WorkMode.Master, CheckMode.Chk_CRC, EndMark.Add_CR)
-        AddRows("Protocols_Hex", {1, "0101", DBNull.Value}, {2, "0202", DBNull.Value})
+        AddRows("Protocols_Hex", {1, "0101", DBNull.Value}, {2, "0202", DBNull.Value}, {3, DBNull.Value, DBNull.Value})
         bRecordProtocol = True
         bRecordError = True
         main.timer_Master.Interval = 1000
@@ -146,7 +146,8 @@ Public Class MainTests
         WriteFarEnd(far, GetEntirePackage("AA01", CheckMode.Chk_CRC, EndMark.Add_CR, DisplayMode.HexMode))
         Assert.Equal(GetEntirePackage("0202", CheckMode.Chk_CRC, EndMark.Add_CR, DisplayMode.HexMode), ReadFarEnd(far))
         WriteFarEnd(far, "AA02FFFF0D")
-        Pump(300)
+        ' the row with no Master value is passed over, and the first row comes round again
+        Assert.Equal(GetEntirePackage("0101", CheckMode.Chk_CRC, EndMark.Add_CR, DisplayMode.HexMode), ReadFarEnd(far))
         main.Item_Close.PerformClick()
 
         Dim slaves As List(Of DataRow) = Rows("SELECT * FROM Protocols_Hex ORDER BY [ID]")
@@ -156,7 +157,7 @@ Public Class MainTests
         Assert.Single(errors)
         Assert.Equal("AA02FFFF0D", errors(0)("Data1"))
         Assert.NotEqual("", errors(0)("TickCount1"))
-        Assert.Equal({2, 1, 1}, {nRecordTotal, nRecordRight, nRecordError})
+        Assert.Equal({3, 1, 1}, {nRecordTotal, nRecordRight, nRecordError})
         nRecordTotal = 0
     End Sub
 
