@@ -210,7 +210,11 @@ Public Class frmMain
         strEventType = e.EventType.ToString
         nEvent = PortsProcess.ComEvents.Others
 
-        Me.Invoke(dCOM)
+        ' As in comPort_DataReceived, an Invoke after the form's handle is gone is ignored.
+        Try
+            Me.Invoke(dCOM)
+        Catch exp As Exception
+        End Try
     End Sub
 
     ' ---------------------------------------------------------------------
@@ -220,7 +224,11 @@ Public Class frmMain
         strEventType = e.EventType.ToString
         nEvent = PortsProcess.ComEvents.Others
 
-        Me.Invoke(dCOM)
+        ' As in comPort_DataReceived, an Invoke after the form's handle is gone is ignored.
+        Try
+            Me.Invoke(dCOM)
+        Catch exp As Exception
+        End Try
     End Sub
 
     ' ================================================================================
