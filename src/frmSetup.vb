@@ -227,6 +227,13 @@ Public Class frmSetup
 
     ' OK,  then save...
     Private Sub btOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btOK.Click
+        ' A baud rate that is not a whole number above zero is refused, and the dialog stays open.
+        Dim nBaudRate As Integer
+        If Not Integer.TryParse(cmbBaudRate.Text, nBaudRate) OrElse nBaudRate < 1 Then
+            MessageBox.Show("Illegal baud rate!", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
+
         ' Get protocol length, apply to receive buffer. 
         nProtocolLength = StringMatch.ParseInteger(txtLength.Text)
         ' A length below 1 falls back to 5.
@@ -239,7 +246,7 @@ Public Class frmSetup
             Dim bStatus As Boolean = .timer_Port.Enabled
             .timer_Port.Enabled = False
             ' Change interval of timer_Port, according to baud rate. 
-            .timer_Port.Interval = PortsProcess.GetPortDelayMS(nProtocolLength, Integer.Parse(cmbBaudRate.Text))
+            .timer_Port.Interval = PortsProcess.GetPortDelayMS(nProtocolLength, nBaudRate)
             .timer_Port.Enabled = bStatus
 
             With .comPort
@@ -251,48 +258,55 @@ Public Class frmSetup
                     PortsProcess.ClosePort(frmMain.comPort)
                 End If
 
-                .PortName = cmbPort.Text
-                .BaudRate = Integer.Parse(cmbBaudRate.Text)
+                Try
+                    .PortName = cmbPort.Text
+                    .BaudRate = nBaudRate
 
-                ' Check parity. 
-                Select Case cmbParity.Text
-                    Case "Odd"
-                        .Parity = Parity.Odd
-                    Case "Even"
-                        .Parity = Parity.Even
-                    Case "Mark"
-                        .Parity = Parity.Mark
-                    Case "Space"
-                        .Parity = Parity.Space
-                    Case Else
-                        .Parity = Parity.None
-                End Select
+                    ' Check parity. 
+                    Select Case cmbParity.Text
+                        Case "Odd"
+                            .Parity = Parity.Odd
+                        Case "Even"
+                            .Parity = Parity.Even
+                        Case "Mark"
+                            .Parity = Parity.Mark
+                        Case "Space"
+                            .Parity = Parity.Space
+                        Case Else
+                            .Parity = Parity.None
+                    End Select
 
-                'Select Flow Control
-                If rb_FlowNone.Checked Then
-                    .Handshake = Handshake.None
-                End If
-                If rb_FlowXOnXOff.Checked Then
-                    .Handshake = Handshake.XOnXOff
-                End If
-                If rb_FlowRequestToSend.Checked Then
-                    .Handshake = Handshake.RequestToSend
-                End If
-                If rb_FlowAll.Checked Then
-                    .Handshake = Handshake.RequestToSendXOnXOff
-                End If
+                    'Select Flow Control
+                    If rb_FlowNone.Checked Then
+                        .Handshake = Handshake.None
+                    End If
+                    If rb_FlowXOnXOff.Checked Then
+                        .Handshake = Handshake.XOnXOff
+                    End If
+                    If rb_FlowRequestToSend.Checked Then
+                        .Handshake = Handshake.RequestToSend
+                    End If
+                    If rb_FlowAll.Checked Then
+                        .Handshake = Handshake.RequestToSendXOnXOff
+                    End If
 
-                .DataBits = Integer.Parse(cmbDataBits.Text)
-                If cmbStopBits.Text = "1.5" Then
-                    .StopBits = StopBits.OnePointFive
-                Else
-                    ' "1" and "2" convert to StopBits.One and StopBits.Two.
-                    .StopBits = Integer.Parse(cmbStopBits.Text)
-                End If
-
-                If bOpen Then
-                    PortsProcess.OpenPort(frmMain.comPort, 50)
-                End If
+                    .DataBits = Integer.Parse(cmbDataBits.Text)
+                    If cmbStopBits.Text = "1.5" Then
+                        .StopBits = StopBits.OnePointFive
+                    Else
+                        ' "1" and "2" convert to StopBits.One and StopBits.Two.
+                        .StopBits = Integer.Parse(cmbStopBits.Text)
+                    End If
+                Catch exp As Exception
+                    ' A value the port refuses is shown, and the dialog stays open.
+                    MessageBox.Show(exp.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Exit Sub
+                Finally
+                    ' The port is opened again if it was open, whether or not the values took.
+                    If bOpen Then
+                        PortsProcess.OpenPort(frmMain.comPort, 50)
+                    End If
+                End Try
             End With
 
             ' Get interval, apply to the related working variables. 

@@ -86,6 +86,28 @@ Public Class MainTests
     End Sub
 
     <Fact>
+    Public Sub Setup_OKRefusesABadBaudRateOrPortAndKeepsThePortOpen()
+        Dim main As frmMain = ShowMain(DisplayMode.HexMode, WorkMode.Normal, CheckMode.Chk_None, EndMark.Add_None)
+        main.Item_Open.PerformClick()
+        Dim setup As frmSetup = Forms.frmSetup
+        setup.Show()
+
+        setup.cmbBaudRate.Text = "96OO"
+        Dim message = Answer("OK")
+        setup.btOK.PerformClick()
+        Assert.Equal("Illegal baud rate!", message())
+        Assert.Equal(9600, main.comPort.BaudRate)
+
+        setup.cmbBaudRate.Text = "9600"
+        setup.cmbPort.Text = ""
+        message = Answer("OK")
+        setup.btOK.PerformClick()
+        Assert.NotNull(message())
+        Assert.True(setup.Visible)
+        Assert.Equal("/dev/ttyS90, 9600, None, 8, One, Open", GetComStatus(main.comPort))
+    End Sub
+
+    <Fact>
     Public Sub Send_WritesTheFrameWithCheckAndEndMarkAndLogsIt()
         Dim main As frmMain = ShowMain(DisplayMode.HexMode, WorkMode.Normal, CheckMode.Chk_CRC, EndMark.Add_CR)
         main.Item_Open.PerformClick()
