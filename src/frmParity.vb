@@ -76,9 +76,9 @@ Public Class frmParity
             Case 3
                 txtResult.Text = addStrBCSValue(str, DisplayMode.HexMode)
             Case 4
-                ' Byte count is half the character count of the text as it stands, so "0A1B" gives
-                ' 2.
-                txtResult.Text = str.Length / 2
+                ' Byte count is half the count of hex characters, spaces left out, so "0A 1B"
+                ' gives 2; an odd last character makes no byte, as in the checks.
+                txtResult.Text = ByteProcess.DeleteSpaceFromHexChars(str).Length \ 2
         End Select
 
     End Sub

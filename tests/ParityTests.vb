@@ -21,7 +21,7 @@ Public Class ParityTests
         Assert.Equal("61B8", Calculate(parity, parity.rb_CheckSum, "450000730000400040110000C0A80001C0A800C7"))
         Assert.Equal("03", Calculate(parity, parity.rb_Xor, "0102"))
         Assert.Equal("01", Calculate(parity, parity.rb_Add, "80 81"))
-        Assert.Equal("3", Calculate(parity, parity.rb_Length, "0A1B2C"))
+        Assert.Equal("3", Calculate(parity, parity.rb_Length, "0A 1B 2C"))
         ' an empty box leaves the result as it was
         Assert.Equal("3", Calculate(parity, parity.rb_Xor, ""))
     End Sub
