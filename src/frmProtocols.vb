@@ -224,7 +224,7 @@ Public Class frmProtocols
             Return
         End If
 
-        ' Rebinding after the delete also resets nRecords, which btFormat relies on.
+        ' Rebinding after the delete also resets nRecords.
         RefreshData()
 
     End Sub
@@ -237,11 +237,13 @@ Public Class frmProtocols
 
         Dim role As String
 
-        ' nRecords comes from the last RefreshData, and columns 1 and 2 are taken to be Master and
+        ' The rows are those in dt now, with rows added or deleted since the last RefreshData; a
+        ' deleted row stays in dt until it is written. Columns 1 and 2 are taken to be Master and
         ' Slave.
-        For i = 0 To nRecords - 1
+        For i = 0 To dt.Rows.Count - 1
+            If dt.Rows(i).RowState = DataRowState.Deleted Then Continue For
             For j As Integer = 1 To 2 Step 1
-                ' i - row index - from 0 to nRecords -1
+                ' i - row index - from 0 to dt.Rows.Count - 1
                 ' j - column index - Master = 1; Slave = 2
 
                 If j = 1 Then
@@ -252,9 +254,8 @@ Public Class frmProtocols
 
 
                 If IsDBNull(dt.Rows(i).Item(j)) Then
-                    ' A null Master cell leaves the j loop, so that row's Slave cell is skipped
-                    ' too.
-                    Exit For
+                    ' A null cell is left as it is, and the row's other cell is still formatted.
+                    Continue For
                 Else
                     str = dt.Rows(i).Item(j)
 

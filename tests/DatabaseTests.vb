@@ -71,7 +71,7 @@ Public Class DatabaseTests
     <Fact>
     Public Sub Protocols_FormatNamesTheFirstBadHexCellAndSavesOnlyWhenAllAreGood()
         nDisplayMode = DisplayMode.HexMode
-        AddRows("Protocols_Hex", {1, "0a03", "0b**"}, {2, "01", "ABC"})
+        AddRows("Protocols_Hex", {1, "0a03", "0b**"}, {2, "01", "ABC"}, {3, "bad", "bad"})
         Dim protocols As frmProtocols = ShowProtocols()
         Assert.Equal("Hex Protocols Management", protocols.Text)
 
@@ -83,9 +83,12 @@ Public Class DatabaseTests
         Dim bs As BindingSource = protocols.dgv.DataSource
         CType(bs(1), DataRowView)("Slave") = "ABCD"
         bs.EndEdit()
+        ' a row deleted in the grid is not formatted, and its delete is saved
+        bs.RemoveAt(2)
         message = Answer("OK")
         protocols.btFormat.PerformClick()
         Assert.Equal("Format OK!", message())
+        Assert.Equal("1,2", IDs("Protocols_Hex"))
         Assert.Equal("0A03", Table("SELECT * FROM Protocols_Hex ORDER BY [ID]").Rows(0)("Master"))
         Assert.Equal("0B**", Table("SELECT * FROM Protocols_Hex ORDER BY [ID]").Rows(0)("Slave"))
     End Sub
