@@ -89,8 +89,9 @@ Public Class frmPhoneBook
         End If
 
         If nRecords > 0 Then
-            ' Only column 3 is used here, without the area code, from the row with the lowest ID.
-            txtPhone.Text = dt.Rows(0).Item(3)
+            ' Only column 3 is used here, without the area code, from the row with the lowest ID;
+            ' a row with no number leaves the box empty.
+            txtPhone.Text = dt.Rows(0).Item(3).ToString
         End If
 
         Debug_Disable()

@@ -146,8 +146,12 @@ Public Class DatabaseTests
 
     <Fact>
     Public Sub PhoneBook_AnEmptyOrLetteredNumberDisablesDial()
+        ' the first entry has no number: the window loads to its end, with the box empty
+        AddRows("PhoneBook", {1, "Nobody", DBNull.Value, DBNull.Value, ""})
         For Each strPhone As String In {"", "12a4"}
             Dim phoneBook As frmPhoneBook = ShowPhoneBook()
+            Assert.Equal("Name", phoneBook.dgv.Columns("Name1").HeaderText)
+            Assert.Equal("", phoneBook.txtPhone.Text)
             Forms.frmMain.Item_Dial.Enabled = True
             phoneBook.txtPhone.Text = strPhone
             phoneBook.btOK.PerformClick()
