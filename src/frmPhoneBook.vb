@@ -181,7 +181,11 @@ Public Class frmPhoneBook
 
     Private Sub btEnlarge_Click(sender As Object, e As EventArgs) Handles btEnlarge.Click
         myData.EnlargeID(0)
-        myData.WriteData()
+        ' A failed write keeps bDataChanged, so SaveChanges tries it again.
+        If myData.WriteData() = -1 Then
+            MessageBox.Show(myData.ErrorWrite, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
         bDataChanged = False
     End Sub
 
@@ -189,7 +193,10 @@ Public Class frmPhoneBook
         ' Reloads first so NormalID works on freshly read rows.
         RefreshData()
         myData.NormalID(0)
-        myData.WriteData()
+        If myData.WriteData() = -1 Then
+            MessageBox.Show(myData.ErrorWrite, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
         bDataChanged = False
     End Sub
 

@@ -193,7 +193,11 @@ Public Class frmProtocols
 
         myData.EnlargeID(0)
 
-        myData.WriteData()
+        ' A failed write keeps bDataChanged, so SaveChanges tries it again.
+        If myData.WriteData = -1 Then
+            MessageBox.Show(myData.ErrorWrite, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
+        End If
 
         ' The renumbered table has just been written, so there is nothing left for SaveChanges to
         ' write.
@@ -206,7 +210,10 @@ Public Class frmProtocols
         ' edits.
         RefreshData()
         myData.NormalID(0)
-        myData.WriteData()
+        If myData.WriteData = -1 Then
+            MessageBox.Show(myData.ErrorWrite, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
+        End If
 
         bDataChanged = False
 

@@ -51,6 +51,17 @@ Public Class DatabaseTests
         protocols.btNormal.PerformClick()
         Assert.Equal("1,2,3,4,5,6,7,8,9,10,11,12,13", IDs("Protocols_Char"))
         Assert.Equal("between", Table("SELECT * FROM Protocols_Char ORDER BY [ID]").Rows(1)("Master"))
+
+        ' rows deleted by another hand: the failed write is reported, and tried again on close
+        Dim other As New ADO_NET_ACCESS(strDataPath, "SELECT * FROM Protocols_Char", AccessVersion.Version_2010)
+        other.DeleteAll()
+        other.WriteData()
+        Dim message = Answer("OK")
+        protocols.btEnlarge.PerformClick()
+        Assert.Contains("Concurrency", message())
+        message = Answer("OK")
+        protocols.Close()
+        Assert.Contains("Concurrency", message())
     End Sub
 
     <Fact>
