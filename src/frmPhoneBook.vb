@@ -181,23 +181,16 @@ Public Class frmPhoneBook
 
     Private Sub btEnlarge_Click(sender As Object, e As EventArgs) Handles btEnlarge.Click
         myData.EnlargeID(0)
-        ' A failed write keeps bDataChanged, so SaveChanges tries it again.
-        If myData.WriteData() = -1 Then
-            MessageBox.Show(myData.ErrorWrite, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Exit Sub
-        End If
-        bDataChanged = False
+        ' Renumbering changes the rows, so bDataChanged is set and SaveChanges writes them; a
+        ' failed write is reported and tried again on the next save.
+        SaveChanges()
     End Sub
 
     Private Sub btNormal_Click(sender As Object, e As EventArgs) Handles btNormal.Click
         ' Reloads first so NormalID works on freshly read rows.
         RefreshData()
         myData.NormalID(0)
-        If myData.WriteData() = -1 Then
-            MessageBox.Show(myData.ErrorWrite, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Exit Sub
-        End If
-        bDataChanged = False
+        SaveChanges()
     End Sub
 
     Private Sub btDeleteAll_Click(sender As Object, e As EventArgs) Handles btDeleteAll.Click

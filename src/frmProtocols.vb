@@ -193,15 +193,9 @@ Public Class frmProtocols
 
         myData.EnlargeID(0)
 
-        ' A failed write keeps bDataChanged, so SaveChanges tries it again.
-        If myData.WriteData = -1 Then
-            MessageBox.Show(myData.ErrorWrite, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Return
-        End If
-
-        ' The renumbered table has just been written, so there is nothing left for SaveChanges to
-        ' write.
-        bDataChanged = False
+        ' Renumbering changes the rows, so bDataChanged is set and SaveChanges writes them; a
+        ' failed write is reported and tried again on the next save.
+        SaveChanges()
 
     End Sub
 
@@ -210,12 +204,7 @@ Public Class frmProtocols
         ' edits.
         RefreshData()
         myData.NormalID(0)
-        If myData.WriteData = -1 Then
-            MessageBox.Show(myData.ErrorWrite, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Return
-        End If
-
-        bDataChanged = False
+        SaveChanges()
 
     End Sub
 
