@@ -9,7 +9,7 @@ Module CommonParity
     End Enum
 
     ''' <summary>
-    ''' frmSetup keeps the modes numbered 2 or lower in char mode.
+    ''' frmSetup keeps the modes up to Chk_Add in char mode.
     ''' </summary>
     Public Enum CheckMode
         Chk_None = 0

@@ -551,7 +551,7 @@ Public Class frmMain
         Dim strData = Me.txtData.Text
         Dim strResult As String
 
-        If nDisplayMode = 0 Then
+        If nDisplayMode = CommonParity.DisplayMode.CharMode Then
             strResult = ByteProcess.InsertCharToString(strData, " "c)
             If bCapitalize Then strResult = strResult.ToUpper
 
@@ -576,7 +576,7 @@ Public Class frmMain
         Dim strData = Me.txtData.Text
         Dim strResult As String
 
-        If nDisplayMode = 0 Then
+        If nDisplayMode = CommonParity.DisplayMode.CharMode Then
             ' char
             strResult = ByteProcess.TrimAllChar(strData, " ", "")
             If bCapitalize Then strResult = strResult.ToUpper

@@ -344,9 +344,9 @@ Public Class frmSetup
             chkDelSpace.Enabled = True
             chkCapitalize.Enabled = True
 
-            ' Char mode keeps only check modes numbered 2 or lower. Higher ones revert to None,
-            ' and checking rb_GroupNone re-runs the Record Error rule.
-            If nCheckMode > 2 Then
+            ' Char mode keeps only check modes up to Chk_Add. Higher ones revert to None, and
+            ' checking rb_GroupNone re-runs the Record Error rule.
+            If nCheckMode > CommonParity.CheckMode.Chk_Add Then
                 nCheckMode = CommonParity.CheckMode.Chk_None
                 rb_GroupNone.Checked = True
             End If
