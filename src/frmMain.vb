@@ -293,7 +293,7 @@ Public Class frmMain
     ' ---------------------------------------------------------------------
     ' timer_port.tick
     ' After verifying, 16 bytes arrive 40ms
-    ' comPort.event -> tag: timer.enable -> frxProcess.store data
+    ' comPort event -> ProcessCOM: timer enabled -> this tick: frame handled and stored
     Private Sub timer_Port_Tick(sender As Object, e As EventArgs) Handles timer_Port.Tick
         ' The raw hex is saved before any processing, so an error row can store exactly what
         ' arrived.
@@ -765,7 +765,7 @@ Public Class frmMain
 
     ' ---------------------------------------------------------------------
     ' Caller ID
-    Private Sub Item_Caller_Click(sender As Object, e As EventArgs) Handles Item_CallerID.Click
+    Private Sub Item_CallerID_Click(sender As Object, e As EventArgs) Handles Item_CallerID.Click
         SetModemStatus()
 
         Dim strCaller As String
