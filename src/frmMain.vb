@@ -631,10 +631,8 @@ Public Class frmMain
     ' ---------------------------------------------------------------------
     ' open port
     Private Sub Item_Open_Click(sender As Object, e As EventArgs) Handles Item_Open.Click
-        Dim lRet As Integer
-        lRet = PortsProcess.OpenPort(comPort, 50)
         ' OpenPort returns -1 when the port cannot be opened.
-        If lRet = -1 Then
+        If PortsProcess.OpenPort(comPort, 50) = -1 Then
             MessageBox.Show("Port is in use or no such port!", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         Else

@@ -101,12 +101,6 @@ Public Class frmPhoneBook
     End Sub
 
     Private Sub frmPhoneBook_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
-        Dim nRows As Integer
-        If dgv.AllowUserToAddRows Then
-            nRows = dgv.RowCount - 2
-        Else
-            nRows = dgv.RowCount - 1
-        End If
         DisplayFirstRow(dgv)
     End Sub
 

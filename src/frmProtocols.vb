@@ -46,9 +46,7 @@ Public Class frmProtocols
     End Sub
 
     Private Sub Debug_Enable()
-        Dim dgvTem As DataGridView = dgv
-
-        With dgvTem
+        With dgv
             .AllowUserToResizeRows = True
             .AllowUserToResizeColumns = True
             .ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.EnableResizing
@@ -60,9 +58,7 @@ Public Class frmProtocols
     End Sub
 
     Private Sub Debug_Disable()
-        Dim dgvTem As DataGridView = dgv
-
-        With dgvTem
+        With dgv
             .AllowUserToResizeRows = False
             .AllowUserToResizeColumns = False
             .ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.DisableResizing
@@ -125,12 +121,7 @@ Public Class frmProtocols
     End Sub
 
     Private Sub frmProtocols_VisibleChanged(sender As Object, e As EventArgs) Handles MyBase.VisibleChanged
-
-        Dim dgvTem As DataGridView = dgv
-
-        DisplayLastRow(dgvTem)
-
-        dgv = dgvTem
+        DisplayLastRow(dgv)
     End Sub
 
     Private Sub frmProtocols_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
