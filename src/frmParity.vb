@@ -136,16 +136,16 @@ Public Class frmParity
         End If
 
         'Hex -> String
-        Dim temp As String = ByteProcess.NormalizeHexChars(txtHex.Text)
+        Dim strHex As String = ByteProcess.NormalizeHexChars(txtHex.Text)
 
         Select Case nIndex_Transform
 
             Case 0
-                txtString.Text = ByteProcess.HexCharsToString(temp)
+                txtString.Text = ByteProcess.HexCharsToString(strHex)
             Case 1
-                txtString.Text = ByteProcess.UnicodeHexCharsToString(temp, True)
+                txtString.Text = ByteProcess.UnicodeHexCharsToString(strHex, True)
             Case 2
-                txtString.Text = ByteProcess.UnicodeHexCharsToString(temp, False)
+                txtString.Text = ByteProcess.UnicodeHexCharsToString(strHex, False)
 
         End Select
 

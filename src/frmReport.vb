@@ -148,8 +148,8 @@ Public Class frmReport
         dt_Report.Rows(0)("nNoResponse") = nRecordTotal - nRecordRight - nRecordError
         ' VB "/" divides as floating point, so 45 right of 50 gives 0.9, which P2 formats as
         ' "90.00%" (culture-dependent).
-        Dim ratio1 As Decimal = nRecordRight / nRecordTotal
-        dt_Report.Rows(0)("Ratio") = ratio1.ToString("P2")
+        Dim ratio As Decimal = nRecordRight / nRecordTotal
+        dt_Report.Rows(0)("Ratio") = ratio.ToString("P2")
 
         If myData_Report.WriteData() = -1 Then
             'error
