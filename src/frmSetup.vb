@@ -228,8 +228,8 @@ Public Class frmSetup
     ' OK,  then save...
     Private Sub btOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btOK.Click
         ' A baud rate that is not a whole number above zero is refused, and the dialog stays open.
-        Dim nBaudRate As Integer
-        If Not Integer.TryParse(cmbBaudRate.Text, nBaudRate) OrElse nBaudRate < 1 Then
+        Dim nBaudRate As Integer = StringMatch.ParseInteger(cmbBaudRate.Text)
+        If nBaudRate < 1 Then
             MessageBox.Show("Illegal baud rate!", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
