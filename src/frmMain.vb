@@ -167,7 +167,7 @@ Public Class frmMain
             ' The interval is the time one full frame takes on the wire plus 5 ms, assuming 10 bit
             ' times per byte. For example, 16 bytes at 9600 baud is 16*10*1000/9600 = 16.67, plus
             ' 5 gives 21.67, stored as 22 ms. BaudRate must be above zero or the division fails.
-            timer_Port.Interval = nProtocolLength * 10 * 1000 / .BaudRate + 5
+            timer_Port.Interval = PortsProcess.GetPortDelayMS(nProtocolLength, .BaudRate)
             If bIsOpen Then .Open()
         End With
     End Sub
