@@ -7,7 +7,6 @@ Public Class frmProtocols
     Private strQuery As String
     Private myData As ADO_NET_ACCESS
     Private dt As DataTable
-    Private nRecords As Integer
     Private WithEvents bs As New BindingSource
 
     ''' <summary>
@@ -24,7 +23,6 @@ Public Class frmProtocols
         End If
 
         dt = myData.dt
-        nRecords = myData.nRecords
 
 
         bs.DataSource = myData.dt
@@ -211,7 +209,6 @@ Public Class frmProtocols
             Return
         End If
 
-        ' Rebinding after the delete also resets nRecords.
         RefreshData()
 
     End Sub
